@@ -1,0 +1,101 @@
+' One test a job, through the MiniGen form as the program shows it: pick a mode, click its buttons.
+Public Class MiniGenTests
+    Private Shared Function Open() As MiniGen
+        Dim form As New MiniGen()
+        form.Show()
+        Application.DoEvents()
+        Return form
+    End Function
+
+    Private Shared Function Generate(form As MiniGen, mode As String) As Bitmap
+        CType(form.Controls(mode), RadioButton).Checked = True
+        CType(form.Controls("genBtn"), Button).PerformClick()
+        Return CType(form.Controls("imgBox"), PictureBox).Image
+    End Function
+
+    Private Shared Function HasPixel(bmp As Bitmap, c As Color) As Boolean
+        For i = 0 To bmp.Width - 1
+            For j = 0 To bmp.Height - 1
+                If bmp.GetPixel(i, j).ToArgb() = c.ToArgb() Then Return True
+            Next
+        Next
+        Return False
+    End Function
+
+    <Fact>
+    Public Sub GenerateNoColorKeepsSpriteColors()
+        Using form = Open()
+            Dim bmp = Generate(form, "bwBtn")
+            Assert.Equal(form.Controls("imgBox").Size, bmp.Size)
+            Assert.True(HasPixel(bmp, Color.FromArgb(255, 0, 0)))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub GenerateInColorModesRecolorsHairFaceAndEyes()
+        Using form = Open()
+            For Each mode In {"normalColorBtn", "animeColorBtn", "anyColorBtn"}
+                Dim bmp = Generate(form, mode)
+                Assert.False(HasPixel(bmp, Color.FromArgb(255, 0, 0)), mode & " left face red")
+                Assert.False(HasPixel(bmp, Color.FromArgb(0, 0, 255)), mode & " left iris blue")
+                Assert.False(HasPixel(bmp, Color.FromArgb(150, 180, 255)), mode & " left hair blue")
+            Next
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CopyPutsThePictureOnTheClipboard()
+        Using form = Open()
+            Dim copyBtn = CType(form.Controls("copyBtn"), Button)
+            Clipboard.Clear()
+            copyBtn.PerformClick()
+            Assert.False(Clipboard.ContainsImage())
+            Generate(form, "normalColorBtn")
+            copyBtn.PerformClick()
+            Assert.True(Clipboard.ContainsImage())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SaveWritesThePicture()
+        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString() & ".png")
+        Dim dialogs = 0
+        ' Modal dialogs run their own message loop, in which this timer answers them.
+        Using form = Open(), answer As New Timer With {.Interval = 200}
+            AddHandler answer.Tick, Sub()
+                                        For Each f As Form In Application.OpenForms
+                                            For Each c As Control In f.Controls
+                                                If TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then
+                                                    dialogs += 1
+                                                    c.Text = path
+                                                    ClickButton(f, "Save")
+                                                    Return
+                                                End If
+                                            Next
+                                            If ClickButton(f, "No") Then Return
+                                        Next
+                                    End Sub
+            answer.Start()
+            Dim saveBtn = CType(form.Controls("saveBtn"), Button)
+            saveBtn.PerformClick()
+            Assert.Equal(0, dialogs)
+            Dim bmp = Generate(form, "normalColorBtn")
+            saveBtn.PerformClick()
+            Assert.Equal(1, dialogs)
+            Using saved As New Bitmap(path)
+                Assert.Equal(bmp.Size, saved.Size)
+            End Using
+        End Using
+        IO.File.Delete(path)
+    End Sub
+
+    Private Shared Function ClickButton(f As Form, text As String) As Boolean
+        For Each c As Control In f.Controls
+            If TypeOf c Is Button AndAlso c.Text = text Then
+                CType(c, Button).PerformClick()
+                Return True
+            End If
+        Next
+        Return False
+    End Function
+End Class
