@@ -64,14 +64,13 @@ Public Class MiniGenTests
         Using form = Open(), answer As New Timer With {.Interval = 200}
             AddHandler answer.Tick, Sub()
                                         For Each f As Form In Application.OpenForms
-                                            For Each c As Control In f.Controls
-                                                If TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then
-                                                    dialogs += 1
-                                                    c.Text = path
-                                                    ClickButton(f, "Save")
-                                                    Return
-                                                End If
-                                            Next
+                                            Dim fileName = f.Controls.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                                            If fileName IsNot Nothing Then
+                                                dialogs += 1
+                                                fileName.Text = path
+                                                ClickButton(f, "Save")
+                                                Return
+                                            End If
                                             If ClickButton(f, "No") Then Return
                                         Next
                                     End Sub
@@ -90,12 +89,8 @@ Public Class MiniGenTests
     End Sub
 
     Private Shared Function ClickButton(f As Form, text As String) As Boolean
-        For Each c As Control In f.Controls
-            If TypeOf c Is Button AndAlso c.Text = text Then
-                CType(c, Button).PerformClick()
-                Return True
-            End If
-        Next
-        Return False
+        Dim button = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text = text)
+        button?.PerformClick()
+        Return button IsNot Nothing
     End Function
 End Class
