@@ -104,13 +104,13 @@ Public Class MiniGen
         If Not bwBtn.Checked Then
 
             '*** FIND HAIR, SKIN and EYE COLOR ***  ------------------------------
-            If normalColorBtn.Checked Or animeColorBtn.Checked Then
+            If normalColorBtn.Checked Then
                 ' Next's upper bound is exclusive, so R is 60 to 229, G is 10 to 39 below R and B
                 ' is 10 to 59 below G, floored at 0. For example, R=100, G=75, B=45 gives a brown.
                 hairColorR = rGen.Next(60, 230)
                 hairColorG = hairColorR - rGen.Next(10, 40)
                 hairColorB = Math.Max(0, hairColorG - rGen.Next(10, 60))
-            Else  'Anycolor
+            Else  'Anime or Anycolor
                 ' This gives each channel 0 to 254; 255 is never picked.
                 hairColorR = rGen.Next(0, 255)
                 hairColorG = rGen.Next(0, 255)
@@ -163,20 +163,20 @@ Public Class MiniGen
             ' into hair color.
             bmpGraph.DrawImage(tempEyes(rGen.Next(0, tempEyes.Length)), 0, 0, bmp.Width, bmp.Height)
 
-            If normalColorBtn.Checked Then
+            If normalColorBtn.Checked Or animeColorBtn.Checked Then
                 If rGen.Next(0, 2) = 1 Then
                     'light skin
-                    skinColorR = rGen.Next(110, 220)
-                    skinColorG = rGen.Next(110, 240)
-                    skinColorB = rGen.Next(0, 100)
+                    skinColorR = rGen.Next(200, 256)
+                    skinColorG = skinColorR - rGen.Next(25, 55)
+                    skinColorB = skinColorG - rGen.Next(25, 70)
                 Else
                     'dark skin
-                    skinColorR = rGen.Next(0, 100)
-                    skinColorG = rGen.Next(110, 240)
-                    skinColorB = rGen.Next(110, 240)
+                    skinColorR = rGen.Next(80, 170)
+                    skinColorG = skinColorR - rGen.Next(30, 65)
+                    skinColorB = Math.Max(0, skinColorG - rGen.Next(10, 60))
                 End If
             Else
-                'anime mode makes any color skin
+                'any color mode makes any color skin
                 skinColorR = rGen.Next(0, 255)
                 skinColorG = rGen.Next(0, 255)
                 skinColorB = rGen.Next(0, 255)
@@ -238,6 +238,7 @@ Public Class MiniGen
             ' In black-and-white mode the plain eye sprites are drawn last with no recoloring.
             bmpGraph.DrawImage(tempEyes(rGen.Next(0, tempEyes.Length)), 0, 0, bmp.Width, bmp.Height)
         End If
+        bmpGraph.Dispose()
         imgBox.Image = bmp
         Me.Cursor = Cursors.Default
     End Sub
@@ -251,7 +252,9 @@ Public Class MiniGen
     Private Sub saveBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles saveBtn.Click
         If imgBox.Image Is Nothing Then Exit Sub
         If SaveFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
-            imgBox.Image.Save(SaveFileDialog1.FileName)
+            ' The file type follows the extension; one that no encoder knows is saved as png.
+            Dim codec = Imaging.ImageCodecInfo.GetImageEncoders().FirstOrDefault(Function(c) c.FilenameExtension.Split(";"c).Contains("*" & IO.Path.GetExtension(SaveFileDialog1.FileName).ToUpper()))
+            If codec Is Nothing Then imgBox.Image.Save(SaveFileDialog1.FileName) Else imgBox.Image.Save(SaveFileDialog1.FileName, codec, Nothing)
             If MsgBox("Results saved as " & SaveFileDialog1.FileName & _
                    vbNewLine & vbNewLine & "Open file?", _
                            MsgBoxStyle.YesNo, Nothing) = MsgBoxResult.Yes Then

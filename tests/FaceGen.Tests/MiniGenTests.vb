@@ -22,6 +22,10 @@ Public Class MiniGenTests
         Return False
     End Function
 
+    Private Shared Function IsNatural(c As Color) As Boolean
+        Return c.R > c.G AndAlso c.G > c.B
+    End Function
+
     <Fact>
     Public Sub GenerateNoColorKeepsSpriteColors()
         Using form = Open()
@@ -40,6 +44,19 @@ Public Class MiniGenTests
                 Assert.False(HasPixel(bmp, Color.FromArgb(0, 0, 255)), mode & " left iris blue")
                 Assert.False(HasPixel(bmp, Color.FromArgb(150, 180, 255)), mode & " left hair blue")
             Next
+            ' Normal and anime skin stay in the natural range (R > G > B); anime hair leaves it.
+            Dim animeHairLeftRange = False
+            For i = 1 To 12
+                For Each mode In {"normalColorBtn", "animeColorBtn"}
+                    Dim bmp = Generate(form, mode)
+                    ' Points of the 400x320 sprites that only the face, or only the hair, covers.
+                    Dim skin = bmp.GetPixel(bmp.Width * 232 \ 400, bmp.Height * 204 \ 320)
+                    Dim hair = bmp.GetPixel(bmp.Width * 118 \ 400, bmp.Height * 95 \ 320)
+                    Assert.True(IsNatural(skin), mode & " skin " & skin.ToString())
+                    If mode = "animeColorBtn" AndAlso hair.A = 255 AndAlso Not IsNatural(hair) Then animeHairLeftRange = True
+                Next
+            Next
+            Assert.True(animeHairLeftRange, "anime hair stayed natural")
         End Using
     End Sub
 
