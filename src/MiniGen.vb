@@ -15,7 +15,6 @@ Public Class MiniGen
         Dim EarsPics() As Bitmap
         Dim NosePics() As Bitmap
         Dim RedEyesPics() As Bitmap
-        Dim BlueEyesPics() As Bitmap
 
         Dim hairColorR, hairColorG, hairColorB As Integer
         Dim hairColor As Color
