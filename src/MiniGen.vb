@@ -68,36 +68,36 @@ Public Class MiniGen
 
         ' Setup EyesPics and Hair Picks depending on Color/NoColor
 
-        Dim tempEyes As Bitmap() = RedEyesPics
-        Dim tempHair1 As Bitmap() = BlueHairBackPics
-        Dim tempHair2 As Bitmap() = BlueHairOverEarsPics
-        Dim tempHair3 As Bitmap() = BlueFaceHairPics
+        Dim EyesToShow As Bitmap() = RedEyesPics
+        Dim HairBackToShow As Bitmap() = BlueHairBackPics
+        Dim HairOverEarsToShow As Bitmap() = BlueHairOverEarsPics
+        Dim FaceHairToShow As Bitmap() = BlueFaceHairPics
 
         If bwBtn.Checked Then
             ' NoColor Images
-            tempEyes = EyesPics
-            tempHair1 = HairBackPics
-            tempHair2 = HairOverEarsPics
-            tempHair3 = FaceHairPics
+            EyesToShow = EyesPics
+            HairBackToShow = HairBackPics
+            HairOverEarsToShow = HairOverEarsPics
+            FaceHairToShow = FaceHairPics
         End If
 
         ' Setup necessary Images to Show, Layer them on a Bitmap object and add color
 
-        Dim SpritesToShow()() As Bitmap = {tempHair1, EarsPics, FacePics, EyebrowsPics, _
+        Dim SpritesToShow()() As Bitmap = {HairBackToShow, EarsPics, FacePics, EyebrowsPics, _
                            EyelashesPics, MouthPics, NosePics}
         ' Draw order is paint order. Next(0, 3) returns 0 to 2, so one picture in three uses this
         ' second order, with ears and face first and the over-face hair layer on top.
         If rGen.Next(0, 3) = 1 Then
-            SpritesToShow = {EarsPics, FacePics, tempHair2, EyebrowsPics, _
-                            EyelashesPics, MouthPics, NosePics, tempHair3}
+            SpritesToShow = {EarsPics, FacePics, HairOverEarsToShow, EyebrowsPics, _
+                            EyelashesPics, MouthPics, NosePics, FaceHairToShow}
         End If
 
         ' Each sprite is stretched to the full box size, so every layer lines up only if all
         ' sprites share one canvas size.
         Dim bmp As New Bitmap(imgBox.Width, imgBox.Height)
         Dim bmpGraph As Graphics = Graphics.FromImage(bmp)
-        For Each o As Bitmap() In SpritesToShow
-            bmpGraph.DrawImage(o(rGen.Next(0, o.Length)), 0, 0, bmp.Width, bmp.Height)
+        For Each layerPics As Bitmap() In SpritesToShow
+            bmpGraph.DrawImage(layerPics(rGen.Next(0, layerPics.Length)), 0, 0, bmp.Width, bmp.Height)
         Next
 
         If Not bwBtn.Checked Then
@@ -160,7 +160,7 @@ Public Class MiniGen
 
             ' The eyes are drawn only after both hair passes, so their light pixels are not turned
             ' into hair color.
-            bmpGraph.DrawImage(tempEyes(rGen.Next(0, tempEyes.Length)), 0, 0, bmp.Width, bmp.Height)
+            bmpGraph.DrawImage(EyesToShow(rGen.Next(0, EyesToShow.Length)), 0, 0, bmp.Width, bmp.Height)
 
             If normalColorBtn.Checked Or animeColorBtn.Checked Then
                 If rGen.Next(0, 2) = 1 Then
@@ -235,7 +235,7 @@ Public Class MiniGen
 
         Else ' NoColor
             ' In black-and-white mode the plain eye sprites are drawn last with no recoloring.
-            bmpGraph.DrawImage(tempEyes(rGen.Next(0, tempEyes.Length)), 0, 0, bmp.Width, bmp.Height)
+            bmpGraph.DrawImage(EyesToShow(rGen.Next(0, EyesToShow.Length)), 0, 0, bmp.Width, bmp.Height)
         End If
         bmpGraph.Dispose()
         imgBox.Image = bmp
